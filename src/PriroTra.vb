@@ -287,7 +287,7 @@ Public Class PriroTra
                     tempName = System.IO.Path.GetTempFileName()
 
                     'Compress Input file
-                    Dim crc32 As New SharpZipLib.Checksums.Crc32
+                    Dim crc32 As New SharpZipLib.Checksum.Crc32
                     Dim zipOutput As New SharpZipLib.Zip.ZipOutputStream(System.IO.File.Create(tempName & ".zip"))
                     Dim ZipEntry As SharpZipLib.Zip.ZipEntry
                     Dim bytarrCompressedDictionary() As Byte

@@ -7,6 +7,10 @@ Imports System.Xml.Serialization
 
 Namespace com.brideto.dev2
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
+    Public Delegate Sub ListProjectsCompletedEventHandler(ByVal sender As Object, ByVal e As ListProjectsCompletedEventArgs)
+    
     ''' <summary>
     ''' Passes the string reply of a background ListProjects call to its completion handler. The
     ''' error, the cancel flag and the caller's state are kept by the base class.
@@ -46,9 +50,7 @@ Namespace com.brideto.dev2
     ''' The handler signature needed to receive TELLAVEL_ListProjectsCompletedEventArgs; sender is the
     ''' object that raised the completion.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub TELLAVEL_ListProjectsCompletedEventHandler(ByVal sender As Object, ByVal e As TELLAVEL_ListProjectsCompletedEventArgs)
     
     ''' <summary>
@@ -79,9 +81,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for a completed background NewRun call.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub NewRunCompletedEventHandler(ByVal sender As Object, ByVal e As NewRunCompletedEventArgs)
     
     ''' <summary>
@@ -113,9 +113,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for the TELLAVEL_ form of the NewRun completion.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub TELLAVEL_NewRunCompletedEventHandler(ByVal sender As Object, ByVal e As TELLAVEL_NewRunCompletedEventArgs)
     
     ''' <summary>
@@ -146,9 +144,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for a completed background GetResults call.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub GetResultsCompletedEventHandler(ByVal sender As Object, ByVal e As GetResultsCompletedEventArgs)
     
     ''' <summary>
@@ -179,9 +175,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for the TELLAVEL_ form of the GetResults completion.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub TELLAVEL_GetResultsCompletedEventHandler(ByVal sender As Object, ByVal e As TELLAVEL_GetResultsCompletedEventArgs)
     
     ''' <summary>
@@ -211,9 +205,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for a completed background ListRuns call.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub ListRunsCompletedEventHandler(ByVal sender As Object, ByVal e As ListRunsCompletedEventArgs)
     
     ''' <summary>
@@ -244,9 +236,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for the TELLAVEL_ form of the ListRuns completion.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub TELLAVEL_ListRunsCompletedEventHandler(ByVal sender As Object, ByVal e As TELLAVEL_ListRunsCompletedEventArgs)
     
     ''' <summary>
@@ -276,9 +266,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for a completed background Initialize call.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub InitializeCompletedEventHandler(ByVal sender As Object, ByVal e As InitializeCompletedEventArgs)
     
     ''' <summary>
@@ -309,9 +297,7 @@ Namespace com.brideto.dev2
     ''' <summary>
     ''' The handler signature for the TELLAVEL_ form of the Initialize completion.
     ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub TELLAVEL_InitializeCompletedEventHandler(ByVal sender As Object, ByVal e As TELLAVEL_InitializeCompletedEventArgs)
     
     ''' <summary>

@@ -62,7 +62,7 @@ Namespace com.brideto.www
         ''' </summary>
         Public Sub New()
             MyBase.New
-            Me.Url = "https://www.brideto.com/soap/eam.asmx"
+            Me.Url = Global.PriroTra.My.MySettings.Default.PriroTra_com_brideto_www_EAM
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

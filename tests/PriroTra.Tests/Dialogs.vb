@@ -1,0 +1,52 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the modal boxes a click opens. While it lives, a timer on the test's thread hands each
+''' open form other than the main form to the given action; by default a message box has its
+''' text recorded and is closed.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly OnDialog As Action(Of Form)
+    Private WithEvents Tick As New Timer With {.Interval = 50}
+
+    Public Sub New(Optional ByVal onDialog As Action(Of Form) = Nothing)
+        Me.OnDialog = onDialog
+        Tick.Start()
+    End Sub
+
+    Private Sub Tick_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Tick.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.Close()
+            ElseIf OnDialog IsNot Nothing AndAlso f.Modal Then
+                OnDialog(f)
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Tick.Stop()
+    End Sub
+
+    ''' <summary>Creates and shows the program's main form, as its start does.</summary>
+    Public Shared Function ShowMain() As Global.PriroTra.PriroTra
+        Dim main As New Global.PriroTra.PriroTra
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ''' <summary>Sets values under the program's registry key.</summary>
+    Public Shared Sub SetKey(ByVal ParamArray nameValues() As String)
+        Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\BrideTo\TELLAVEL")
+        For i = 0 To nameValues.Length - 1 Step 2
+            key.SetValue(nameValues(i), nameValues(i + 1))
+        Next
+    End Sub
+End Class
