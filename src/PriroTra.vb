@@ -240,7 +240,19 @@ Public Class PriroTra
     End Sub
 
     Private Sub lnkNewUser_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkNewUser.LinkClicked
-        Process.Start("http://www.brideto.com")
+        OpenWithShell("http://www.brideto.com")
+    End Sub
+
+    ''' <summary>
+    ''' Opens an address or a file with the desktop's own program. Mono's shell execute stops
+    ''' short of xdg-open, so under Mono xdg-open is started by name.
+    ''' </summary>
+    Private Sub OpenWithShell(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & target & """")
+        Else
+            Process.Start(target)
+        End If
     End Sub
 
     Private Sub cboProject_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboProject.SelectedValueChanged
@@ -679,7 +691,7 @@ Public Class PriroTra
                     sr.Close()
                     outStream.Close()
 
-                    System.Diagnostics.Process.Start(Me.dlgFile.FileName.Substring(0, Me.dlgFile.FileName.Length - 3) & "vrml")
+                    OpenWithShell(Me.dlgFile.FileName.Substring(0, Me.dlgFile.FileName.Length - 3) & "vrml")
                 End If
             Else
                 MsgBox("The XSLT Stylesheet (" & System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\xml2vrml.xsl) can not be found. It is required for this command to work.")
@@ -790,7 +802,7 @@ Public Class PriroTra
                     sr.Close()
                     outStream.Close()
 
-                    System.Diagnostics.Process.Start(Me.dlgFile.FileName.Substring(0, Me.dlgFile.FileName.Length - 3) & "htm")
+                    OpenWithShell(Me.dlgFile.FileName.Substring(0, Me.dlgFile.FileName.Length - 3) & "htm")
                 End If
             Else
                 MsgBox("The XSLT Stylesheet (" & System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\results_tech.xsl) can not be found. It is required for this command to work.")

@@ -4,8 +4,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Drives the modal boxes a click opens. While it lives, a timer on the test's thread hands each
-''' open form other than the main form to the given action; by default a message box has its
-''' text recorded and is closed.
+''' open modal form to the given action; a message box has its text recorded and is closed.
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable
@@ -38,6 +37,29 @@ Friend Class Dialogs
     Public Shared Function ShowMain() As Global.PriroTra.PriroTra
         Dim main As New Global.PriroTra.PriroTra
         main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ''' <summary>Starts the stand-in service on a free port of 127.0.0.1.</summary>
+    Public Shared Function StartService() As EamService
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim service As New EamService(port)
+        service.Start()
+        Return service
+    End Function
+
+    ''' <summary>Shows the main form pointed at the service, and logs in with its Login button.</summary>
+    Public Shared Function LogIn(ByVal service As EamService, ByVal username As String, ByVal password As String, Optional ByVal saveLogin As Boolean = False) As Global.PriroTra.PriroTra
+        Dim main = ShowMain()
+        main.objTELLAVEL.Url = service.Url
+        main.txtUsername.Text = username
+        main.txtPassword.Text = password
+        main.chkSaveLogin.Checked = saveLogin
+        main.btnLogin.PerformClick()
         Application.DoEvents()
         Return main
     End Function
