@@ -313,7 +313,7 @@ Public Class PriroTra
                     ' exactly Length bytes.
                     ReDim bytarrDictionary(fileToRead.Length - 1)
                     fileToRead.Read(bytarrDictionary, 0, bytarrDictionary.Length)
-                    ZipEntry = New SharpZipLib.Zip.ZipEntry(dlgFile.FileName.Substring(dlgFile.FileName.LastIndexOf("\") + 1))
+                    ZipEntry = New SharpZipLib.Zip.ZipEntry(dlgFile.FileName.Substring(dlgFile.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
                     ZipEntry.DateTime = Date.Now
                     ZipEntry.Size = fileToRead.Length
                     fileToRead.Close()
@@ -420,15 +420,15 @@ Public Class PriroTra
                     Me.gbXMLFile = Me.dlgFile.FileName.ToString
                     Me.lblFile.Text = .FileName
                     ' The label is 376 pixels wide. A longer path keeps its first 7 characters
-                    ' plus the last segment, including the backslash. For example,
+                    ' plus the last segment, including its separator. For example,
                     ' "C:\Users\me\models\house.xml" shows as "C:\User.. ..\house.xml".
                     If lblFile.PreferredWidth > 375 Then
-                        Me.lblFile.Text = Strings.Left(.FileName, 7) & ".. .." & Strings.Right(.FileName, (.FileName.Length - .FileName.LastIndexOf("\")))
+                        Me.lblFile.Text = Strings.Left(.FileName, 7) & ".. .." & Strings.Right(.FileName, (.FileName.Length - .FileName.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     End If
                     tipNewUser.SetToolTip(lblFile, .FileName)
                     ' The run title defaults to the file name with its extension, such as
                     ' "house.xml".
-                    Me.txtRunTitle.Text = Strings.Right(.FileName, .FileName.Length - .FileName.LastIndexOf("\") - 1)
+                    Me.txtRunTitle.Text = Strings.Right(.FileName, .FileName.Length - .FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1)
                     Me.grpVRML.Enabled = True
                     Me.btnVRML.Enabled = True
 

@@ -11,6 +11,7 @@ Public Class EamService
     Private Shared ReadOnly Ns As XNamespace = "http://tempuri.org/TELLAVEL/WebService"
     Private ReadOnly listener As New HttpListener
     Private ReadOnly data As XElement
+    Private ReadOnly credits As New Dictionary(Of String, Integer)
     Public ReadOnly Port As Integer
 
     ''' <summary>Serves on http://127.0.0.1:(port)/ until the console closes; the port is 8080 when none is given.</summary>
@@ -38,6 +39,16 @@ Public Class EamService
         Dim serving As New Thread(AddressOf Serve)
         serving.IsBackground = True
         serving.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Gives an account the credit for one run. The stand-in gives none of its own: only a test's
+    ''' own call does.
+    ''' </summary>
+    Public Sub GiveCredit(ByVal userId As Integer)
+        SyncLock credits
+            credits(CStr(userId)) = If(credits.ContainsKey(CStr(userId)), credits(CStr(userId)), 0) + 1
+        End SyncLock
     End Sub
 
     Public Sub [Stop]()
@@ -84,7 +95,7 @@ Public Class EamService
             Dim found = data.<account>.FirstOrDefault(Function(a) a.@username = arg("Username") AndAlso a.@password = arg("Password"))
             Return If(found Is Nothing, "Invalid username or password.", found.@id)
         End If
-        If Not {"ListProjects", "ListRuns", "GetResults"}.Contains(name) Then
+        If Not {"ListProjects", "ListRuns", "GetResults", "NewRun"}.Contains(name) Then
             Throw New InvalidOperationException("Unknown operation: " & operation.Name.LocalName)
         End If
 
@@ -104,11 +115,41 @@ Public Class EamService
                 Dim runs = From r In data.<run> Where r.@project = project.@id
                            Select <run><id><%= r.@id %></id><title><%= r.@title %></title><daterun><%= r.@daterun %></daterun><submittedby><%= r.@submittedby %></submittedby><status><%= r.@status %></status></run>
                 Return If(runs.Any(), (<runs><%= runs %></runs>).ToString(SaveOptions.DisableFormatting), "")
+            Case "NewRun"
+                Return NewRun(account, data.<project>.FirstOrDefault(Function(p) p.@id = arg("ProjectID") AndAlso rights(p) IsNot Nothing), arg("Title"), arg("zegbXML"))
             Case Else
                 Dim run = data.<run>.FirstOrDefault(Function(r) r.@id = arg("RunID") AndAlso data.<project>.Any(Function(p) p.@id = r.@project AndAlso rights(p) IsNot Nothing))
                 If run Is Nothing Then Return "No such run among your projects."
                 Return "http://127.0.0.1:" & Port & "/results.aspx?runid=" & run.@id & "&type=" & arg("ResultType")
         End Select
+    End Function
+
+    ''' <summary>
+    ''' Takes a zipped, Base64 gbXML model as a new run of a project the account may write to. A run
+    ''' costs a credit; without one nothing is stored and the purchase address is the answer.
+    ''' </summary>
+    Private Function NewRun(ByVal account As XElement, ByVal project As XElement, ByVal title As String, ByVal model As String) As String
+        If project Is Nothing OrElse project.<rights>.First(Function(r) r.@account = account.@id).Value.Contains("Read Only") Then
+            Return "You may not add runs to this project."
+        End If
+        Using zip As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(New MemoryStream(Convert.FromBase64String(model)))
+            zip.GetNextEntry()
+            If XElement.Load(zip).Name.LocalName <> "gbXML" Then Return "The model is not a gbXML file."
+        End Using
+        If String.IsNullOrWhiteSpace(title) Then Return "Please give the run a title."
+        If data.<run>.Any(Function(r) r.@project = project.@id AndAlso r.@title = title) Then
+            Return "This project already has a run titled " & title & ". Please choose another title."
+        End If
+        SyncLock credits
+            If Not credits.ContainsKey(account.@id) OrElse credits(account.@id) = 0 Then
+                Return "http://127.0.0.1:" & Port & "/purchase.aspx?projectid=" & project.@id & "&hasCredit=false"
+            End If
+            credits(account.@id) -= 1
+        End SyncLock
+        Dim id = data.<run>.Max(Function(r) CInt(r.@id)) + 1
+        data.Add(<run id=<%= id %> project=<%= project.@id %> title=<%= title %> daterun=<%= Date.Now.ToString("s") %>
+                     submittedby=<%= account.@username %> status="Analysis Completed"/>)
+        Return "http://127.0.0.1:" & Port & "/results.aspx?runid=" & id & "&type=0"
     End Function
 
 End Class

@@ -64,6 +64,14 @@ Friend Class Dialogs
         Return main
     End Function
 
+    ''' <summary>Writes a model file in a folder of its own and gives its path.</summary>
+    Public Shared Function WriteModel(ByVal xml As String, Optional ByVal name As String = "model.xml") As String
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, name), xml)
+        Return IO.Path.Combine(folder, name)
+    End Function
+
     ''' <summary>Sets values under the program's registry key.</summary>
     Public Shared Sub SetKey(ByVal ParamArray nameValues() As String)
         Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\BrideTo\TELLAVEL")
