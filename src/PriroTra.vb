@@ -630,7 +630,7 @@ Public Class PriroTra
     Private Sub btnVRML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVRML.Click
         Try
             ' The stylesheet is looked up in the executable's own folder.
-            If System.IO.File.Exists(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\xml2vrml.xsl") Then
+            If System.IO.File.Exists(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\xml2vrml.xsl") Then
                 If Me.dlgFile.FileName.Length = 0 Then
                     MsgBox("Please select a gbXML file before continuing.", vbInformation)
                 Else
@@ -658,7 +658,7 @@ Public Class PriroTra
 
                     Dim tempName As System.IO.Stream = New System.IO.MemoryStream
 
-                    xsl_transform.Load(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\xml2vrml.xsl")
+                    xsl_transform.Load(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\xml2vrml.xsl")
 
                     Dim outStream As New System.IO.MemoryStream
 
@@ -694,7 +694,7 @@ Public Class PriroTra
                     OpenWithShell(Me.dlgFile.FileName.Substring(0, Me.dlgFile.FileName.Length - 3) & "vrml")
                 End If
             Else
-                MsgBox("The XSLT Stylesheet (" & System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\xml2vrml.xsl) can not be found. It is required for this command to work.")
+                MsgBox("The XSLT Stylesheet (" & System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\xml2vrml.xsl) can not be found. It is required for this command to work.")
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -741,7 +741,7 @@ Public Class PriroTra
 
     Private Sub btnSurfaces_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSurfaces.Click
         Try
-            If System.IO.File.Exists(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\results_tech.xsl") Then
+            If System.IO.File.Exists(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\results_tech.xsl") Then
                 If Me.dlgFile.FileName.Length = 0 Then
                     MsgBox("Please select a gbXML file before continuing.", vbInformation)
                 Else
@@ -775,7 +775,7 @@ Public Class PriroTra
 
                     Dim tempName As System.IO.Stream = New System.IO.MemoryStream
 
-                    xsl_transform.Load(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\results_tech.xsl")
+                    xsl_transform.Load(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\results_tech.xsl")
 
                     Dim outStream As New System.IO.MemoryStream
 
@@ -805,7 +805,7 @@ Public Class PriroTra
                     OpenWithShell(Me.dlgFile.FileName.Substring(0, Me.dlgFile.FileName.Length - 3) & "htm")
                 End If
             Else
-                MsgBox("The XSLT Stylesheet (" & System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\")) & "\results_tech.xsl) can not be found. It is required for this command to work.")
+                MsgBox("The XSLT Stylesheet (" & System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\results_tech.xsl) can not be found. It is required for this command to work.")
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -64,6 +64,17 @@ Friend Class Dialogs
         Return main
     End Function
 
+    ''' <summary>Chooses a model with the main form's Select gbXML File button, driving its dialog.</summary>
+    Public Shared Sub ChooseFile(ByVal main As Global.PriroTra.PriroTra, ByVal path As String)
+        Dim part = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main.dlgFile)
+        Using New Dialogs(Sub(f)
+                              CType(part("fileNameComboBox"), ComboBox).Text = path
+                              CType(part("openSaveButton"), Button).PerformClick()
+                          End Sub)
+            main.btnFile.PerformClick()
+        End Using
+    End Sub
+
     ''' <summary>Writes a model file in a folder of its own and gives its path.</summary>
     Public Shared Function WriteModel(ByVal xml As String, Optional ByVal name As String = "model.xml") As String
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>Choosing a gbXML model and sending it as a new run, against the stand-in service.</summary>
 Public Class NewRunTests
     Implements IDisposable
@@ -82,12 +80,8 @@ Public Class NewRunTests
     <Fact>
     Public Sub ChoosingAModelFillsTheFileLabelAndTheRunTitle()
         Dim path = Dialogs.WriteModel(Model, "house.xml")
-        Using main = LogIn(), boxes As New Dialogs(Sub(f)
-                                                     Dim part = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main.dlgFile)
-                                                     CType(part("fileNameComboBox"), ComboBox).Text = path
-                                                     CType(part("openSaveButton"), Button).PerformClick()
-                                                 End Sub)
-            main.btnFile.PerformClick()
+        Using boxes As New Dialogs, main = LogIn()
+            Dialogs.ChooseFile(main, path)
             Assert.Equal(path, main.lblFile.Text)
             Assert.Equal("house.xml", main.txtRunTitle.Text)
             Assert.True(main.btnVRML.Enabled)
