@@ -91,3 +91,26 @@ Friend Class Dialogs
         Next
     End Sub
 End Class
+
+''' <summary>
+''' Tests against the stand-in service, started on a free port for each test, with no proxy and
+''' no saved login in the registry.
+''' </summary>
+Public MustInherit Class WithStandIn
+    Implements IDisposable
+
+    Protected ReadOnly service As EamService = Dialogs.StartService()
+
+    Protected Sub New()
+        Dialogs.SetKey("use_proxy", "False", "savelogin", "False")
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        service.Stop()
+    End Sub
+
+    ''' <summary>The titles of a list bound to projects or runs.</summary>
+    Protected Shared Function Titles(ByVal list As IList) As String()
+        Return list.Cast(Of DataRowView).Select(Function(row) CStr(row("title"))).ToArray()
+    End Function
+End Class

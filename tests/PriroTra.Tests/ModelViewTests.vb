@@ -8,23 +8,21 @@ Imports System.Text.RegularExpressions
 ''' command line is the one that starts PriroTra.exe.
 ''' </summary>
 Public Class ModelViewTests
-    Implements IDisposable
+    Inherits WithStandIn
 
     <DllImport("__Internal")>
     Private Shared Function mono_runtime_set_main_args(ByVal argc As Integer, ByVal argv() As String) As Integer
     End Function
 
-    Private ReadOnly service As EamService = Dialogs.StartService()
     Private ReadOnly commandLine() As String = Environment.GetCommandLineArgs()
 
     Public Sub New()
-        Dialogs.SetKey("use_proxy", "False", "savelogin", "False")
         mono_runtime_set_main_args(1, {Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PriroTra.exe")})
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         mono_runtime_set_main_args(commandLine.Length, commandLine)
-        service.Stop()
+        MyBase.Dispose()
     End Sub
 
     Private Shared Function Surface(ByVal id As String, ByVal type As String, ByVal width As Integer, ByVal height As Integer) As String

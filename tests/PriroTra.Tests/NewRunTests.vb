@@ -1,21 +1,8 @@
 ''' <summary>Choosing a gbXML model and sending it as a new run, against the stand-in service.</summary>
 Public Class NewRunTests
-    Implements IDisposable
+    Inherits WithStandIn
 
     Private Const Model As String = "<gbXML xmlns=""http://www.gbxml.org/schema"" lengthUnit=""Feet"" areaUnit=""SquareFeet""><Campus id=""c1"" /></gbXML>"
-    Private ReadOnly service As EamService = Dialogs.StartService()
-
-    Public Sub New()
-        Dialogs.SetKey("use_proxy", "False", "savelogin", "False")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        service.Stop()
-    End Sub
-
-    Private Shared Function Titles(ByVal main As Global.PriroTra.PriroTra) As String()
-        Return main.lstRuns.Items.Cast(Of DataRowView).Select(Function(row) CStr(row("title"))).ToArray()
-    End Function
 
     ''' <summary>Logs alice in; her first project, which she may write to, is chosen.</summary>
     Private Function LogIn() As Global.PriroTra.PriroTra
@@ -33,7 +20,7 @@ Public Class NewRunTests
         Using opened As New Opened, boxes As New Dialogs, main = LogIn()
             Send(main, Dialogs.WriteModel(Model), "Run A")
             Assert.Equal("iexplore http://127.0.0.1:" & service.Port & "/purchase.aspx?projectid=1&hasCredit=false", opened.First())
-            Assert.Equal({"Baseline", "Better Glazing"}, Titles(main))
+            Assert.Equal({"Baseline", "Better Glazing"}, Titles(main.lstRuns.Items))
             Assert.Empty(boxes.Messages)
         End Using
     End Sub
@@ -44,11 +31,11 @@ Public Class NewRunTests
             service.GiveCredit(101)
             Send(main, Dialogs.WriteModel(Model), "Run A")
             Assert.Equal("iexplore http://127.0.0.1:" & service.Port & "/results.aspx?runid=22&type=0", opened.First())
-            Assert.Equal({"Baseline", "Better Glazing", "Run A"}, Titles(main))
+            Assert.Equal({"Baseline", "Better Glazing", "Run A"}, Titles(main.lstRuns.Items))
 
-            Assert.Equal({"Baseline", "Better Glazing"}, Titles(other))
+            Assert.Equal({"Baseline", "Better Glazing"}, Titles(other.lstRuns.Items))
             other.btnRunList.PerformClick()
-            Assert.Equal({"Baseline", "Better Glazing", "Run A"}, Titles(other))
+            Assert.Equal({"Baseline", "Better Glazing", "Run A"}, Titles(other.lstRuns.Items))
             Assert.Empty(boxes.Messages)
         End Using
     End Sub
@@ -63,7 +50,7 @@ Public Class NewRunTests
             boxes.Messages.Clear()
             Send(main, Dialogs.WriteModel(Model), "  ")
             Assert.Equal({"Please enter a title for this run before continuing."}, boxes.Messages)
-            Assert.Equal({"Baseline", "Better Glazing"}, Titles(main))
+            Assert.Equal({"Baseline", "Better Glazing"}, Titles(main.lstRuns.Items))
         End Using
     End Sub
 

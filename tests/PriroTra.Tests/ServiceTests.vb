@@ -2,21 +2,7 @@ Imports Microsoft.Win32
 
 ''' <summary>Log in, save login, projects, runs and results, against the stand-in service.</summary>
 Public Class ServiceTests
-    Implements IDisposable
-
-    Private ReadOnly service As EamService = Dialogs.StartService()
-
-    Public Sub New()
-        Dialogs.SetKey("use_proxy", "False", "savelogin", "False")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        service.Stop()
-    End Sub
-
-    Private Shared Function Titles(ByVal list As IList) As String()
-        Return list.Cast(Of DataRowView).Select(Function(row) CStr(row("title"))).ToArray()
-    End Function
+    Inherits WithStandIn
 
     <Fact>
     Public Sub LogInListsProjectsAndTheFirstProjectsRuns()
