@@ -29,12 +29,18 @@ Public Class EamService
 
     Public ReadOnly Property Url As String
         Get
-            Return "http://127.0.0.1:" & Port & "/soap/eam.asmx"
+            Return Site & "soap/eam.asmx"
+        End Get
+    End Property
+
+    Private ReadOnly Property Site As String
+        Get
+            Return "http://127.0.0.1:" & Port & "/"
         End Get
     End Property
 
     Public Sub Start()
-        listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+        listener.Prefixes.Add(Site)
         listener.Start()
         Dim serving As New Thread(AddressOf Serve)
         serving.IsBackground = True
@@ -103,24 +109,26 @@ Public Class EamService
         If account Is Nothing OrElse Not (plain OrElse (account.@username = arg("Username") AndAlso account.@password = arg("Password"))) Then
             Return "Invalid username or password."
         End If
-        Dim rights = Function(project As XElement) project.<rights>.FirstOrDefault(Function(r) r.@account = account.@id)
+        Dim rights = Function(p As XElement) p.<rights>.FirstOrDefault(Function(r) r.@account = account.@id)
+        ' ListRuns names the project ProjectId, NewRun ProjectID.
+        Dim project = data.<project>.FirstOrDefault(Function(p) p.@id = If(arg("ProjectId"), arg("ProjectID")))
+        Dim projectRights = If(project Is Nothing, Nothing, rights(project))
         Select Case name
             Case "ListProjects"
                 Dim projects = From p In data.<project> Where rights(p) IsNot Nothing
                                Select <project><id><%= p.@id %></id><dateadded><%= p.@dateadded %></dateadded><rights><%= rights(p).Value %></rights><title><%= p.@title %></title></project>
                 Return If(projects.Any(), (<projects><%= projects %></projects>).ToString(SaveOptions.DisableFormatting), "")
             Case "ListRuns"
-                Dim project = data.<project>.FirstOrDefault(Function(p) p.@id = arg("ProjectId"))
-                If project Is Nothing OrElse rights(project) Is Nothing Then Return "You have no rights on this project."
+                If projectRights Is Nothing Then Return "You have no rights on this project."
                 Dim runs = From r In data.<run> Where r.@project = project.@id
                            Select <run><id><%= r.@id %></id><title><%= r.@title %></title><daterun><%= r.@daterun %></daterun><submittedby><%= r.@submittedby %></submittedby><status><%= r.@status %></status></run>
                 Return If(runs.Any(), (<runs><%= runs %></runs>).ToString(SaveOptions.DisableFormatting), "")
             Case "NewRun"
-                Return NewRun(account, data.<project>.FirstOrDefault(Function(p) p.@id = arg("ProjectID") AndAlso rights(p) IsNot Nothing), arg("Title"), arg("zegbXML"))
+                Return NewRun(account, project, projectRights, arg("Title"), arg("zegbXML"))
             Case Else
                 Dim run = data.<run>.FirstOrDefault(Function(r) r.@id = arg("RunID") AndAlso data.<project>.Any(Function(p) p.@id = r.@project AndAlso rights(p) IsNot Nothing))
                 If run Is Nothing Then Return "No such run among your projects."
-                Return "http://127.0.0.1:" & Port & "/results.aspx?runid=" & run.@id & "&type=" & arg("ResultType")
+                Return Site & "results.aspx?runid=" & run.@id & "&type=" & arg("ResultType")
         End Select
     End Function
 
@@ -128,8 +136,8 @@ Public Class EamService
     ''' Takes a zipped, Base64 gbXML model as a new run of a project the account may write to. A run
     ''' costs a credit; without one nothing is stored and the purchase address is the answer.
     ''' </summary>
-    Private Function NewRun(ByVal account As XElement, ByVal project As XElement, ByVal title As String, ByVal model As String) As String
-        If project Is Nothing OrElse project.<rights>.First(Function(r) r.@account = account.@id).Value.Contains("Read Only") Then
+    Private Function NewRun(ByVal account As XElement, ByVal project As XElement, ByVal rights As XElement, ByVal title As String, ByVal model As String) As String
+        If rights Is Nothing OrElse rights.Value.Contains("Read Only") Then
             Return "You may not add runs to this project."
         End If
         Using zip As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(New MemoryStream(Convert.FromBase64String(model)))
@@ -142,14 +150,14 @@ Public Class EamService
         End If
         SyncLock credits
             If Not credits.ContainsKey(account.@id) OrElse credits(account.@id) = 0 Then
-                Return "http://127.0.0.1:" & Port & "/purchase.aspx?projectid=" & project.@id & "&hasCredit=false"
+                Return Site & "purchase.aspx?projectid=" & project.@id & "&hasCredit=false"
             End If
             credits(account.@id) -= 1
         End SyncLock
         Dim id = data.<run>.Max(Function(r) CInt(r.@id)) + 1
         data.Add(<run id=<%= id %> project=<%= project.@id %> title=<%= title %> daterun=<%= Date.Now.ToString("s") %>
                      submittedby=<%= account.@username %> status="Analysis Completed"/>)
-        Return "http://127.0.0.1:" & Port & "/results.aspx?runid=" & id & "&type=0"
+        Return Site & "results.aspx?runid=" & id & "&type=0"
     End Function
 
 End Class
