@@ -341,6 +341,8 @@ Public Class PriroTra
                         bytarrCompressedDictionary = br.ReadBytes(FileLen(gbXMLZip))
                         fsDictionary.Close()
                     End If
+                    File.Delete(gbXMLZip)
+                    File.Delete(tempName)
 
                     ' The service receives the zip as Base64 text inside the SOAP call.
                     strEncoded = Convert.ToBase64String(bytarrCompressedDictionary)
@@ -349,7 +351,7 @@ Public Class PriroTra
                     ' objTELLAVEL uses it too.
                     objTELLAVEL.Timeout = 2400000
                     strResults = objTELLAVEL.TELLAVEL_NewRun(Username, Password, UserID, Me.txtRunTitle.Text, ProjectID, strEncoded)
-                    If strResults.Substring(0, 7) = "http://" Then
+                    If Strings.Left(strResults, 7) = "http://" Then
                         Dim objProcess As New Process
                         objProcess.StartInfo.FileName = "iexplore"
                         objProcess.StartInfo.Arguments = strResults
@@ -443,7 +445,7 @@ Public Class PriroTra
         Try
             Dim strResults As String
             strResults = objTELLAVEL.TELLAVEL_GetResults(Username, Password, UserID, RunID, 0)
-            If strResults.Substring(0, 7) = "http://" Then
+            If Strings.Left(strResults, 7) = "http://" Then
                 Dim objProcess As New Process
                 objProcess.StartInfo.FileName = "iexplore"
                 objProcess.StartInfo.Arguments = strResults
@@ -480,12 +482,16 @@ Public Class PriroTra
                 Me.lstRuns.DataSource = datRunSet.Tables(0)
                 Me.lstRuns.DisplayMember = "title"
                 Me.lstRuns.ValueMember = "id"
+            Else
+                Me.lstRuns.DataSource = Nothing
+                Me.lblRunInfo.Text = ""
+                Me.btnViewRun.Enabled = False
             End If
             Me.lstRuns.Enabled = True
             xmlDoc = Nothing
             'Sets first run in list to be selected so current run status is displayed
             'And enables the view run button
-            Me.lstRuns.SetSelected(0, True)
+            If Me.lstRuns.Items.Count > 0 Then Me.lstRuns.SetSelected(0, True)
         Catch ex As Exception
             MsgBox(ex.Message & " Type: " & ex.GetType.ToString)
         End Try

@@ -77,6 +77,11 @@ Public Class ServiceTests
             Assert.Equal("Date added: Mar 1, 2007" & vbLf & "Rights: Full Access", main.lblProjInfo.Text)
             Assert.True(main.grpNewRun.Enabled)
 
+            ' Warehouse has no runs: Office Tower's are no longer listed or viewable.
+            main.cboProject.SelectedValue = "3"
+            Assert.Empty(main.lstRuns.Items)
+            Assert.False(main.btnViewRun.Enabled)
+
             Dim before = main.cboProject.DataSource
             main.btnDefaultProject.PerformClick()
             Assert.NotSame(before, main.cboProject.DataSource)
