@@ -45,14 +45,14 @@ Public Class ClientSecurity
 
             Dim cryptedString(encryptedID.Length) As Byte
 
-            Dim objDESprovider2 As New System.Security.Cryptography.DESCryptoServiceProvider
+            Dim objDESprovider As New System.Security.Cryptography.DESCryptoServiceProvider
 
             Dim objMemoryStream As New System.IO.MemoryStream
             Dim objCryptoStream As System.Security.Cryptography.CryptoStream
             ' Sets up the stream
 
             cryptedString = Convert.FromBase64String(encryptedID)
-            objCryptoStream = New System.Security.Cryptography.CryptoStream(objMemoryStream, objDESprovider2.CreateDecryptor(arrKey, arrInitializationVector), System.Security.Cryptography.CryptoStreamMode.Write)
+            objCryptoStream = New System.Security.Cryptography.CryptoStream(objMemoryStream, objDESprovider.CreateDecryptor(arrKey, arrInitializationVector), System.Security.Cryptography.CryptoStreamMode.Write)
 
 
             ' Writes the string to the crypto stream

@@ -164,7 +164,7 @@ Public Class PriroTra
 
     End Sub
 
-    Private Sub btnNewUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLogin.Click
+    Private Sub btnLogin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLogin.Click
         Dim strResults As String
         Dim strError As String = ""
         Dim xmlDoc As New XmlDocument
