@@ -17,7 +17,7 @@ Public Class ClientSecurity
             Dim arrInitializationVector() As Byte = New Byte() {&HAB, &H34, &HEF, &H1, &H12, &HCD, &H78, &H56}
             Dim objCryptoStream As System.Security.Cryptography.CryptoStream
             Dim arrKey() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
-            Dim arrPlainString() As Byte = System.Text.Encoding.UTF8.GetBytes(idToEncrypt.ToString)
+            Dim arrPlainString() As Byte = System.Text.Encoding.UTF8.GetBytes(idToEncrypt)
             ' Sets up the stream
             objCryptoStream = New System.Security.Cryptography.CryptoStream(destinationMemoryStream, _
                                                                             objDESprovider.CreateEncryptor(arrKey, arrInitializationVector), _

@@ -51,7 +51,7 @@ Public Class PriroTra
         End If
 
         lblVersion.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString
-        lblSOAP.Text = objTELLAVEL.Url.ToString
+        lblSOAP.Text = objTELLAVEL.Url
 
         ' Called here so the proxy is set before any service call and the registry key exists
         ' before Load opens it.
@@ -166,8 +166,6 @@ Public Class PriroTra
 
     Private Sub btnLogin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLogin.Click
         Dim strResults As String
-        Dim strError As String = ""
-        Dim xmlDoc As New XmlDocument
 
         Dim objRegistry As Microsoft.Win32.RegistryKey
         Dim objRegSubKey As Microsoft.Win32.RegistryKey
@@ -236,7 +234,6 @@ Public Class PriroTra
             MsgBox(ex.Message)
         End Try
         Me.Cursor = Cursors.Default
-        xmlDoc = Nothing
     End Sub
 
     Private Sub lnkNewUser_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkNewUser.LinkClicked
@@ -330,8 +327,8 @@ Public Class PriroTra
                     ' Finish writes the zip's central directory. The stream must be closed before
                     ' FileLen and the read below so the file on disk is complete.
                     zipOutput.Finish()
-                    CType(zipOutput, SharpZipLib.Zip.Compression.Streams.DeflaterOutputStream).Close()
-                    CType(zipOutput, System.IO.Stream).Dispose()
+                    zipOutput.Close()
+                    zipOutput.Dispose()
                     'Read Compressed file into array
                     gbXMLZip = tempName & ".zip"
                     ReDim bytarrCompressedDictionary(FileLen(gbXMLZip) - 1)
@@ -419,7 +416,7 @@ Public Class PriroTra
                 .FilterIndex = 1
 
                 If .ShowDialog() = DialogResult.OK Then
-                    Me.gbXMLFile = Me.dlgFile.FileName.ToString
+                    Me.gbXMLFile = Me.dlgFile.FileName
                     Me.lblFile.Text = .FileName
                     ' The label is 376 pixels wide. A longer path keeps its first 7 characters
                     ' plus the last segment, including its separator. For example,
@@ -662,8 +659,6 @@ Public Class PriroTra
 
                     Dim xsl_transform As New System.Xml.Xsl.XslTransform
 
-                    Dim tempName As System.IO.Stream = New System.IO.MemoryStream
-
                     xsl_transform.Load(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\xml2vrml.xsl")
 
                     Dim outStream As New System.IO.MemoryStream
@@ -778,8 +773,6 @@ Public Class PriroTra
                     lengthFactor = fLengthFactor(strLengthUnit, strAreaUnit)
 
                     Dim xsl_transform As New System.Xml.Xsl.XslTransform
-
-                    Dim tempName As System.IO.Stream = New System.IO.MemoryStream
 
                     xsl_transform.Load(System.Windows.Forms.Application.ExecutablePath.Substring(0, System.Windows.Forms.Application.ExecutablePath.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\results_tech.xsl")
 
