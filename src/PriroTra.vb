@@ -651,7 +651,7 @@ Public Class PriroTra
                     ' The stylesheets match the fixed gbXML namespace, so any other namespace is
                     ' swapped by text replacement and the document is reparsed. Every occurrence
                     ' of the quoted URI changes, not only the xmlns declaration.
-                    If oldNamespace <> "http://www.gbxml.org/schema" Then
+                    If oldNamespace <> strNewNamespace Then
                         Dim sXml As String = doc.OuterXml
                         sXml = Replace(sXml, """" & oldNamespace & """", """" & strNewNamespace & """")
                         doc.LoadXml(sXml)
@@ -760,7 +760,7 @@ Public Class PriroTra
                     Dim lengthFactor As Double
 
                     Dim oldNamespace As String = doc.DocumentElement.NamespaceURI
-                    If oldNamespace <> "http://www.gbxml.org/schema" Then
+                    If oldNamespace <> strNewNamespace Then
                         sXml = doc.OuterXml
                         sXml = Replace(sXml, """" & oldNamespace & """", """" & strNewNamespace & """")
                         doc.LoadXml(sXml)
