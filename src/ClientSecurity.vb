@@ -43,7 +43,7 @@ Public Class ClientSecurity
             'the key is present in both encrypt and decrypt function
             Dim arrKey() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
 
-            Dim cryptedString(encryptedID.Length) As Byte
+            Dim cryptedString() As Byte
 
             Dim objDESprovider As New System.Security.Cryptography.DESCryptoServiceProvider
 
